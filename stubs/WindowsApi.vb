@@ -1,0 +1,114 @@
+' Stand-in for the Windows shell32 and kernel32 API (ShellExecute, Sleep, SHFILEOPSTRUCT), which
+' is not to be had here. It holds only what Form1 calls. A .bat file is run by a plain stand-in
+' for the command interpreter that knows just the lines Form1 writes; SCHTASKS keeps its tasks,
+' one line each, in SchTasks.txt beside the .bat file, standing in for the Task Scheduler.
+Namespace WindowsApi
+	Public Module Kernel32
+		Public Sub Sleep(ByVal dwMilliseconds As Integer)
+			Threading.Thread.Sleep(dwMilliseconds)
+		End Sub
+	End Module
+
+	Public Module Shell32
+		''' <summary>
+		''' Form1 only declares a variable of this type. A structure needs one field.
+		''' </summary>
+		Public Structure SHFILEOPSTRUCT
+			Public wFunc As Integer
+		End Structure
+
+		''' <summary>
+		''' Finds lpFile in lpDirectory (the working directory when that is empty) and runs a .bat
+		''' file or hands any other file to the system's opener. It returns a value over 32 on
+		''' success and a Windows error code on failure: 2 not found, 5 access denied, 31 no opener.
+		''' </summary>
+		Public Function ShellExecute(ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+			Dim FilePath As String
+			If lpDirectory = "" Or lpDirectory = vbNullChar Then
+				lpDirectory = CurDir()
+			End If
+			FilePath = Path.GetFullPath(Path.Combine(LocalPath(lpDirectory), LocalPath(lpFile)))
+			If Not File.Exists(FilePath) Then
+				Return 2
+			End If
+			Try
+				If LCase(Path.GetExtension(FilePath)) = ".bat" Then
+					RunBatch(FilePath)
+				Else
+					Dim StartInfo As New ProcessStartInfo(FilePath, Replace(lpParameters & "", vbNullChar, ""))
+					StartInfo.UseShellExecute = True
+					StartInfo.WorkingDirectory = Path.GetDirectoryName(FilePath)
+					Process.Start(StartInfo)
+				End If
+			Catch ex As ComponentModel.Win32Exception
+				Return 31
+			Catch ex As Exception
+				Return 5
+			End Try
+			Return 42
+		End Function
+
+		''' <summary>
+		''' "\" is the path separator in the program's paths and in the lines it writes.
+		''' </summary>
+		Private Function LocalPath(ByVal WinPath As String) As String
+			Return Replace(WinPath, "\", Path.DirectorySeparatorChar)
+		End Function
+
+		''' <summary>
+		''' Runs the lines Form1 writes: RD "x" /S/Q, XCOPY "src\*.*" "dst" /S/E/C/I/Q/Y,
+		''' SCHTASKS /CREATE /TN name ... /F and SCHTASKS /DELETE /TN name /F.
+		''' </summary>
+		Private Sub RunBatch(ByVal BatPath As String)
+			Dim Cmdline, Words(), Quoted() As String
+			Dim TaskFile As String = Path.Combine(Path.GetDirectoryName(BatPath), "SchTasks.txt")
+			For Each Cmdline In File.ReadAllLines(BatPath)
+				Cmdline = Replace(Cmdline, "%%", "%")
+				Words = Split(Trim(Cmdline), " ")
+				' Quoted arguments stand at the odd places once the line is split at the quotes.
+				Quoted = Split(Cmdline, """")
+				Select Case UCase(Words(0))
+					Case "RD"
+						If Directory.Exists(LocalPath(Quoted(1))) Then
+							Directory.Delete(LocalPath(Quoted(1)), True)
+						End If
+					Case "XCOPY"
+						CopyTree(Path.GetDirectoryName(LocalPath(Quoted(1))), LocalPath(Quoted(3)))
+					Case "SCHTASKS"
+						Dim Tasks As New List(Of String)
+						If File.Exists(TaskFile) Then
+							Tasks.AddRange(File.ReadAllLines(TaskFile))
+						End If
+						' /F replaces a task of the same name, so both actions first remove it.
+						Tasks.RemoveAll(Function(Task) TaskName(Task) = TaskName(Cmdline))
+						If UCase(Words(1)) = "/CREATE" Then
+							Tasks.Add(Cmdline)
+						End If
+						File.WriteAllLines(TaskFile, Tasks)
+				End Select
+			Next
+		End Sub
+
+		''' <summary>
+		''' The name after /TN in a SCHTASKS line.
+		''' </summary>
+		Private Function TaskName(ByVal Cmdline As String) As String
+			Dim Words() As String = Split(Trim(Cmdline), " ")
+			Return Words(Array.IndexOf(Words, "/TN") + 1)
+		End Function
+
+		''' <summary>
+		''' Copies every file and folder, empty ones too, of FromDir into ToDir, creating it and
+		''' overwriting.
+		''' </summary>
+		Private Sub CopyTree(ByVal FromDir As String, ByVal ToDir As String)
+			Directory.CreateDirectory(ToDir)
+			For Each FromFile As String In Directory.GetFiles(FromDir)
+				File.Copy(FromFile, Path.Combine(ToDir, Path.GetFileName(FromFile)), True)
+			Next
+			For Each SubDir As String In Directory.GetDirectories(FromDir)
+				CopyTree(SubDir, Path.Combine(ToDir, Path.GetFileName(SubDir)))
+			Next
+		End Sub
+	End Module
+End Namespace
