@@ -98,14 +98,14 @@ Friend Class Form1
 		' scheduled task runs the copy.
 		If AtStatus = 0 Then
 			msgw = MsgBox("開始します。よろしいですか。", MsgBoxStyle.OkCancel, "バックアップ")
+			If msgw = 2 Then
+				Exit Sub
+			End If
 			Tsuika.Enabled = False
 			Henkou.Enabled = False
 			Sakuzyo.Enabled = False
 			Setto.Enabled = False
 			Zikkou.Enabled = False
-			If msgw = 2 Then
-				Exit Sub
-			End If
 			
 			If Option2.Checked = True Then
 				Timer1.Enabled = True
@@ -246,7 +246,7 @@ Friend Class Form1
             ' run fires only while the clock is inside that window.
             Rttime = Mid(Sttime, 1, 3) & Microsoft.VisualBasic.Right("0" & CStr(CShort(Mid(Sttime, 4, 2)) + 1), 2) & Mid(Sttime, 6, 3)
 		Else
-			Rttime = Microsoft.VisualBasic.Right("0" & CStr(CShort(Mid(Sttime, 1, 2)) + 1), 2) & "00" & Mid(Sttime, 6, 3)
+			Rttime = Microsoft.VisualBasic.Right("0" & CStr(CShort(Mid(Sttime, 1, 2)) + 1), 2) & ":00" & Mid(Sttime, 6, 3)
 		End If
 		If (TimeValue(CStr(TimeOfDay)) >= TimeValue(Sttime) And TimeValue(CStr(TimeOfDay)) < TimeValue(Rttime) And Smode = True) Then
 			Ready = True

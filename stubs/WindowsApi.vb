@@ -35,10 +35,9 @@ Namespace WindowsApi
 				If LCase(Path.GetExtension(FilePath)) = ".bat" Then
 					RunBatch(FilePath)
 				Else
-					Dim StartInfo As New ProcessStartInfo(FilePath, Replace(lpParameters & "", vbNullChar, ""))
-					StartInfo.UseShellExecute = True
-					StartInfo.WorkingDirectory = Path.GetDirectoryName(FilePath)
-					Process.Start(StartInfo)
+					' xdg-open is the system's opener here. Mono's own shell execute never reaches it
+					' for a file that is not a program.
+					Process.Start("xdg-open", """" & FilePath & """")
 				End If
 			Catch ex As ComponentModel.Win32Exception
 				Return 31
