@@ -131,13 +131,14 @@ Friend Class Form1
 		bkData = ""
 		Sttime = Text1.Text
 		stdatac = List1.Items.Count
-		' The start time must be hh:mm:ss, with colons at positions 3 and 6.
-		If Mid(Sttime, 3, 1) <> ":" Or Mid(Sttime, 6, 1) <> ":" Then
+		' The start time must be hh:mm:ss, digits with colons at positions 3 and 6.
+		If Not Sttime Like "##:##:##*" Then
 			MsgBox("開始時間のﾌｫｰﾏｯﾄを見直し再入力してください。")
 			Exit Sub
 		End If
 		If CShort(Mid(Sttime, 1, 2)) > 23 Or CShort(Mid(Sttime, 4, 2)) > 59 Or CShort(Mid(Sttime, 7, 2)) > 59 Then
 			MsgBox("開始時間のﾌｫｰﾏｯﾄを見直し再入力してください。")
+			Exit Sub
 		End If
 		
 		bkupFile = My.Application.Info.DirectoryPath & "\BkupList"
@@ -215,8 +216,10 @@ Friend Class Form1
 			Kaizyo.Enabled = True
 		End If
 		
-		List1.SelectedIndex = 0
-		List2.SelectedIndex = 0
+		If List1.Items.Count > 0 Then
+			List1.SelectedIndex = 0
+			List2.SelectedIndex = 0
+		End If
 		
 		idx = Minute(Now)
 		Sttime = Text1.Text
@@ -248,18 +251,18 @@ Friend Class Form1
 		Else
 			Rttime = Microsoft.VisualBasic.Right("0" & CStr(CShort(Mid(Sttime, 1, 2)) + 1), 2) & ":00" & Mid(Sttime, 6, 3)
 		End If
-		If (TimeValue(CStr(TimeOfDay)) >= TimeValue(Sttime) And TimeValue(CStr(TimeOfDay)) < TimeValue(Rttime) And Smode = True) Then
+		If (TimeValue(CStr(TimeOfDay)) >= TimeValue(Sttime) And TimeValue(CStr(TimeOfDay)) < TimeValue(Rttime)) Then
 			Ready = True
 		End If
 		logfile = My.Application.Info.DirectoryPath & "\Loghis.txt"
 		filnum = FreeFile
-		' If the selected row is not 0, only that pair is copied and the loop then exits.
-		' Selecting row 0 copies every pair in order.
+		' If a row after 0 is selected, only that pair is copied and the loop then exits.
+		' Selecting row 0, or none, copies every pair in order.
 		thisRec = List1.SelectedIndex
 		If Ready Then
 			Ready = False
 			For i = 1 To DirC
-				If thisRec <> 0 Then
+				If thisRec > 0 Then
 					i = thisRec + 1
 				End If
 				If Option3.Checked Then
@@ -285,7 +288,7 @@ Friend Class Form1
 						
 						Myfrom = "C:\Documents and Settings\" & dirname & "\My Documents"
 					Else
-						Myfrom = "C:\Documents and Settings\" & dirname & "\My Documents"
+						Myto = "C:\Documents and Settings\" & dirname & "\My Documents"
 					End If
 				End If
 				' From here on, any runtime error jumps to ErrorHandler and ends the loop. A log
@@ -346,7 +349,7 @@ Friend Class Form1
                 PrintLine(filnum, DateAndTime.Today & " " & TimeOfDay & " ﾌｧｲﾙ " & GetItemString(List1, i - 1) & " を  ﾌｧｲﾙ " & GetItemString(List2, i - 1) & "へコピ－しました。" & vbCrLf)
 
                 FileClose(filnum)
-                If thisRec <> 0 Then
+                If thisRec > 0 Then
                     Exit For
                 End If
                 
@@ -357,12 +360,17 @@ Friend Class Form1
 			Zikkou.Enabled = True
 			Setto.Enabled = True
 			
-		End If
-		If Smode = False Then
-			MsgBox("終了しました")
+			If Smode = False Then
+				MsgBox("終了しました")
+			End If
 		End If
 		Exit Sub
 ErrorHandler: 
+		Tsuika.Enabled = True
+		Henkou.Enabled = True
+		Sakuzyo.Enabled = True
+		Zikkou.Enabled = True
+		Setto.Enabled = True
 		If Option1.Checked And Smode = False Then
 			MsgBox("ファイルまたはディレクトリがみつかりません。見なおしてください。")
 		Else
@@ -387,6 +395,12 @@ ErrorHandler:
         Dim Rvwd As String
         iRet = MsgBox("ｻｰﾊﾞ起動時間設定の登録をします。よろしいですか。", MsgBoxStyle.OkCancel)
 		If iRet = 1 Then
+            ' Accepts hh:mm or hh:mm:ss. The time is checked before BkupList is rewritten, and the
+            ' hour has two digits because Form1_Load reads the minute at position 4.
+            If Not System.Text.RegularExpressions.Regex.IsMatch(Text1.Text, "^[0-9]{2}:[0-9]{2}(:[0-9]{2})?$") Then
+                MsgBox("開始時間のﾌｫｰﾏｯﾄを見直し再入力してください。")
+                Exit Sub
+            End If
             batoList = My.Application.Info.DirectoryPath & "\BkupList"
             Xret = FreeFile()
             FileOpen(Xret, batoList, OpenMode.Input, OpenAccess.Read)
@@ -423,11 +437,6 @@ ErrorHandler:
 
             InitF = My.Application.Info.DirectoryPath
             If AtStatus <> 0 Then
-                ' Accepts h:mm, hh:mm or hh:mm:ss.
-                If Not System.Text.RegularExpressions.Regex.IsMatch(Text1.Text, "^[0-9]{1,2}:[0-9]{2}(:[0-9]{2})?$") Then
-                    MsgBox("開始時間のﾌｫｰﾏｯﾄを見直し再入力してください。")
-                    Exit Sub
-                End If
                 batoList = My.Application.Info.DirectoryPath & "\AtStart.bat"
                 If AtStatus = 1 Then
                     OorC = WeekCon(WeekdayName(Weekday(Now)))
@@ -557,7 +566,7 @@ ErrorHandler:
 		Dim bato, batoList As String
 		batoList = My.Application.Info.DirectoryPath & "\Xcopycmd.bat"
         Dim InitE, InitF, OorC As String
-		Dim iRet As Integer
+		Dim sei As New SHELLEXECUTEINFO
 		Dim Xret As Short
         Xret = FreeFile()
         FileOpen(Xret, batoList, OpenMode.Output, OpenAccess.Write)
@@ -578,10 +587,19 @@ ErrorHandler:
 		InitE = "Open"
 		InitF = "Xcopycmd.bat"
 		OorC = My.Application.Info.DirectoryPath
-		iRet = ShellExecute(Me.Handle.ToInt32, InitE, InitF, vbNullChar, OorC, 0)
-		' ShellExecute returns without waiting for the batch. The pause spaces out the runs
-		' because every pair rewrites the same Xcopycmd.bat.
-		Sleep(3000)
+		sei.cbSize = System.Runtime.InteropServices.Marshal.SizeOf(sei)
+		sei.fMask = SEE_MASK_NOCLOSEPROCESS
+		sei.hwnd = Me.Handle.ToInt32
+		sei.lpVerb = InitE
+		sei.lpFile = InitF
+		sei.lpDirectory = OorC
+		sei.nShow = 0
+		' ShellExecuteEx hands back the batch's process. Waiting for it to end keeps the next pair
+		' from rewriting Xcopycmd.bat while it runs, and the log line from coming before the copy.
+		If ShellExecuteEx(sei) Then
+			WaitForSingleObject(sei.hProcess, INFINITE)
+			CloseHandle(sei.hProcess)
+		End If
 	End Sub
     Private Sub Estart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Estart.Click
 
@@ -647,10 +665,12 @@ ErrorHandler:
         ' key exists. Form1_Load shows the install prompt only for 1.
         rsvRegKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(xtmp, False)
         If Not rsvRegKey Is Nothing Then
+            rsvRegKey.Close()
             Echeckreturn = Echeckreturn + 10
         Else
             rsvRegKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CLSID\" & xbuf, False)
             If Not rsvRegKey Is Nothing Then
+                rsvRegKey.Close()
                 Echeckreturn = Echeckreturn + 20
             Else
                 xtmp = CStr(Echeckreturn)

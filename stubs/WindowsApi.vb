@@ -1,12 +1,23 @@
-' Stand-in for the Windows shell32 and kernel32 API (ShellExecute, Sleep, SHFILEOPSTRUCT), which
-' is not to be had here. It holds only what Form1 calls. A .bat file is run by a plain stand-in
+' Stand-in for the Windows shell32 and kernel32 API (ShellExecute, ShellExecuteEx,
+' WaitForSingleObject, CloseHandle, SHFILEOPSTRUCT), which is not to be had here. It holds only
+' what Form1 calls. A .bat file is run by a plain stand-in
 ' for the command interpreter that knows just the lines Form1 writes; SCHTASKS keeps its tasks,
 ' one line each, in SchTasks.txt beside the .bat file, standing in for the Task Scheduler.
 Namespace WindowsApi
 	Public Module Kernel32
-		Public Sub Sleep(ByVal dwMilliseconds As Integer)
-			Threading.Thread.Sleep(dwMilliseconds)
-		End Sub
+		Public Const INFINITE As Integer = -1
+
+		''' <summary>
+		''' Waits for a run that ShellExecuteEx started. It returns 0 when the run has ended and
+		''' 258 (WAIT_TIMEOUT) when dwMilliseconds passed first.
+		''' </summary>
+		Public Function WaitForSingleObject(ByVal hHandle As IntPtr, ByVal dwMilliseconds As Integer) As Integer
+			Return If(Runs(hHandle).Join(dwMilliseconds), 0, 258)
+		End Function
+
+		Public Function CloseHandle(ByVal hObject As IntPtr) As Boolean
+			Return Runs.Remove(hObject)
+		End Function
 	End Module
 
 	Public Module Shell32
@@ -17,17 +28,50 @@ Namespace WindowsApi
 			Public wFunc As Integer
 		End Structure
 
+		Public Const SEE_MASK_NOCLOSEPROCESS As Integer = &H40
+
+		Public Structure SHELLEXECUTEINFO
+			Public cbSize As Integer
+			Public fMask As Integer
+			Public hwnd As Integer
+			Public lpVerb As String
+			Public lpFile As String
+			Public lpDirectory As String
+			Public nShow As Integer
+			Public hProcess As IntPtr
+		End Structure
+
+		''' <summary>
+		''' The runs that ShellExecuteEx started, each on its own thread as a started program runs in
+		''' its own process, by the handle it gave out.
+		''' </summary>
+		Friend ReadOnly Runs As New Dictionary(Of IntPtr, Threading.Thread)
+
+		''' <summary>
+		''' Does what ShellExecute does, but returns once the run has started. With
+		''' SEE_MASK_NOCLOSEPROCESS, hProcess is set to a handle for WaitForSingleObject.
+		''' </summary>
+		Public Function ShellExecuteEx(ByRef lpExecInfo As SHELLEXECUTEINFO) As Boolean
+			Dim Info As SHELLEXECUTEINFO = lpExecInfo
+			If Not File.Exists(FindFile(Info.lpFile, Info.lpDirectory)) Then
+				Return False
+			End If
+			Dim Run As New Threading.Thread(Sub() ShellExecute(Info.hwnd, Info.lpVerb, Info.lpFile, vbNullChar, Info.lpDirectory, Info.nShow))
+			Run.Start()
+			If (Info.fMask And SEE_MASK_NOCLOSEPROCESS) <> 0 Then
+				lpExecInfo.hProcess = New IntPtr(Run.ManagedThreadId)
+				Runs(lpExecInfo.hProcess) = Run
+			End If
+			Return True
+		End Function
+
 		''' <summary>
 		''' Finds lpFile in lpDirectory (the working directory when that is empty) and runs a .bat
 		''' file or hands any other file to the system's opener. It returns a value over 32 on
 		''' success and a Windows error code on failure: 2 not found, 5 access denied, 31 no opener.
 		''' </summary>
 		Public Function ShellExecute(ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
-			Dim FilePath As String
-			If lpDirectory = "" Or lpDirectory = vbNullChar Then
-				lpDirectory = CurDir()
-			End If
-			FilePath = Path.GetFullPath(Path.Combine(LocalPath(lpDirectory), LocalPath(lpFile)))
+			Dim FilePath As String = FindFile(lpFile, lpDirectory)
 			If Not File.Exists(FilePath) Then
 				Return 2
 			End If
@@ -45,6 +89,16 @@ Namespace WindowsApi
 				Return 5
 			End Try
 			Return 42
+		End Function
+
+		''' <summary>
+		''' The full path of lpFile in lpDirectory, or in the working directory when that is empty.
+		''' </summary>
+		Private Function FindFile(ByVal lpFile As String, ByVal lpDirectory As String) As String
+			If lpDirectory = "" Or lpDirectory = vbNullChar Then
+				lpDirectory = CurDir()
+			End If
+			Return Path.GetFullPath(Path.Combine(LocalPath(lpDirectory), LocalPath(lpFile)))
 		End Function
 
 		''' <summary>

@@ -84,6 +84,10 @@ Public Class Form1Tests
 		Assert.Equal("02:30:00", F.Text1.Text)
 		Assert.True(F.RadioButton3.Checked)
 		Assert.True(F.Touroku.Enabled)
+
+		' A list saved with every pair deleted holds only the header, and the window still opens.
+		BackupCopyX.My.MyProject.Forms.Form1 = Nothing
+		Assert.True(Start("0N02:30:00").Visible)
 	End Sub
 
 	<Fact>
@@ -168,6 +172,8 @@ Public Class Form1Tests
 		Assert.True(F.Zikkou.Enabled)
 		Assert.Equal({"stale.txt"}, Tree(Dst1))
 
+		' No row is selected after the selected one is deleted.
+		F.List1.ClearSelected()
 		Using Boxes As New MsgBoxes()
 			F.Zikkou.PerformClick()
 			Assert.Equal({"開始します。よろしいですか。", "終了しました"}, Boxes.Texts)
@@ -199,28 +205,40 @@ Public Class Form1Tests
 		End Using
 		Assert.Equal({"old.txt", "sub/o.txt"}, Tree(Src2))
 		Assert.Equal({"a.txt"}, Tree(Src1))
+
+		' A source with the documents marker stands for My Documents, which recovery copies to.
+		' The backup is found, and My Documents, which is not here, is the missing destination.
+		F.List1.Items.Add(Folder("ﾏｲﾄﾞｷｭﾒﾝﾄ", "doc.txt"))
+		F.List2.Items.Add(Src2)
+		F.List1.ClearSelected()
+		F.List1.SelectedIndex = 2
+		Using Boxes As New MsgBoxes()
+			F.Zikkou.PerformClick()
+			Assert.Equal("コピー先のディレクトリがみつかりません。見なおしてください。", Boxes.Texts.Last())
+		End Using
+		Assert.Equal({"doc.txt"}, Tree(Path.Combine(Work, "ﾏｲﾄﾞｷｭﾒﾝﾄ")))
 	End Sub
 
 	<Fact>
 	Public Sub TimerCopiesInsideTheStartMinute()
 		Dim Dst As String = Folder("dst")
-		Dim F As Form1 = Start("1A" & Later(), Folder("src", "a.txt"), Dst)
-		' ﾅｼ sets no schedule and leaves the scheduled flag of the header on.
-		F.RadioButton1.PerformClick()
+		Dim F As Form1 = Start("0N" & Later(), Folder("src", "a.txt"), Dst)
 		F.Option2.PerformClick()
 		F.Timer1.Interval = 100
 		' A start time at minute 59 ends its minute at the next hour.
 		F.Text1.Text = If(Now.Hour = 11, "10:59:00", "11:59:00")
-		Using New MsgBoxes()
+		Using Boxes As New MsgBoxes()
 			F.Zikkou.PerformClick()
-		End Using
-		Assert.True(F.Timer1.Enabled)
-		Pump(Function() False, 1)
-		Assert.Empty(Tree(Dst))
+			Assert.True(F.Timer1.Enabled)
+			Pump(Function() False, 1)
+			Assert.Empty(Tree(Dst))
+			Assert.Equal({"開始します。よろしいですか。"}, Boxes.Texts)
 
-		F.Text1.Text = Format(Now, "HH:mm:ss")
-		Pump(Function() File.Exists(ProgramFile("Loghis.txt")), 20)
-		F.Timer1.Enabled = False
+			F.Text1.Text = Format(Now, "HH:mm:ss")
+			Pump(Function() Boxes.Texts.Count > 1, 20)
+			F.Timer1.Enabled = False
+			Assert.Equal("終了しました", Boxes.Texts(1))
+		End Using
 		Assert.Equal({"a.txt"}, Tree(Dst))
 	End Sub
 
@@ -228,12 +246,13 @@ Public Class Form1Tests
 	Public Sub RegisterChecksTheTimeThenAddsTheWeeklyTask()
 		Dim F As Form1 = Start("0N00:00:00", "/a", "/b")
 		F.RadioButton2.PerformClick()
-		F.Text1.Text = "2:30 AM"
+		F.Text1.Text = "2:30"
 		Using Boxes As New MsgBoxes()
 			F.Touroku.PerformClick()
 			Assert.Equal("開始時間のﾌｫｰﾏｯﾄを見直し再入力してください。", Boxes.Texts.Last())
 		End Using
 		Assert.False(File.Exists(ProgramFile("SchTasks.txt")))
+		Assert.Equal({"0N00:00:00", "/a", "/b"}, File.ReadAllLines(ProgramFile("BkupList")))
 
 		F.Text1.Text = "02:30:00"
 		Using New MsgBoxes()
