@@ -1,8 +1,8 @@
 ' Stand-in for the Windows shell32 and kernel32 API (ShellExecute, ShellExecuteEx,
 ' WaitForSingleObject, CloseHandle, SHFILEOPSTRUCT), which is not to be had here. It holds only
-' what Form1 calls. A .bat file is run by a plain stand-in
-' for the command interpreter that knows just the lines Form1 writes; SCHTASKS keeps its tasks,
-' one line each, in SchTasks.txt beside the .bat file, standing in for the Task Scheduler.
+' what Form1 calls. A .bat file is run by a plain stand-in for the command interpreter that knows
+' just the lines Form1 writes; SCHTASKS keeps its tasks, one line each, in SchTasks.txt beside the
+' .bat file, standing in for the Task Scheduler.
 Namespace WindowsApi
 	Public Module Kernel32
 		Public Const INFINITE As Integer = -1
