@@ -55,8 +55,8 @@ Friend Class Form1
 		
 	End Sub
 	Public Sub showh_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles showh.Click
-		Dim hDC As Integer
-		hDC = Me.Handle.ToInt32
+		Dim hwnd As Integer
+		hwnd = Me.Handle.ToInt32
 		Dim lpOperation As String = "Open"
 		' A relative path is resolved from the working directory. Show flag 1 opens the window
 		' normally.
@@ -64,7 +64,7 @@ Friend Class Form1
 		Dim lpDirectory As String = Nothing
 		Dim lpParameters As String = Nothing
 		Dim lRet As Integer
-		lRet = ShellExecute(hDC, lpOperation, lpFile, lpParameters, lpDirectory, 1)
+		lRet = ShellExecute(hwnd, lpOperation, lpFile, lpParameters, lpDirectory, 1)
 	End Sub
 	Private Sub Tsuika_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Tsuika.Click
 		
@@ -388,11 +388,11 @@ ErrorHandler:
 	End Sub
 	Private Sub Touroku_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Touroku.Click
         Dim bato, batoList As String
-        Dim InitF, InitE, OorC As String
+        Dim lpFile, lpOperation, lpDirectory, dayCode As String
         Dim litemX, Xcount, Xret As Short
         Dim iRet As Integer
-        Dim Twd As IntPtr
-        Dim Rvwd As String
+        Dim hwnd As IntPtr
+        Dim lpParameters As String
         iRet = MsgBox("ｻｰﾊﾞ起動時間設定の登録をします。よろしいですか。", MsgBoxStyle.OkCancel)
 		If iRet = 1 Then
             ' Accepts hh:mm or hh:mm:ss. The time is checked before BkupList is rewritten, and the
@@ -435,39 +435,38 @@ ErrorHandler:
             Next
             FileClose(Xret)
 
-            InitF = My.Application.Info.DirectoryPath
             If AtStatus <> 0 Then
                 batoList = My.Application.Info.DirectoryPath & "\AtStart.bat"
                 If AtStatus = 1 Then
-                    OorC = WeekCon(WeekdayName(Weekday(Now)))
+                    dayCode = WeekCon(WeekdayName(Weekday(Now)))
                     FileOpen(Xret, batoList, OpenMode.Output, OpenAccess.Write)
                     ' /F replaces any existing task. Weekly and daily share the task name Bkupc,
                     ' so registering one mode replaces the other.
-                    bato = "SCHTASKS /CREATE /TN Bkupc /SC WEEKLY /ST " & Text1.Text & " /TR '" & InitF & "\BackupCopyX.exe' /F"
+                    bato = "SCHTASKS /CREATE /TN Bkupc /SC WEEKLY /ST " & Text1.Text & " /TR '" & My.Application.Info.DirectoryPath & "\BackupCopyX.exe' /F"
                     PrintLine(Xret, bato)
                     FileClose(Xret)
                 Else
                     FileOpen(Xret, batoList, OpenMode.Output, OpenAccess.Write)
-                    bato = "SCHTASKS /CREATE /TN Bkupc /SC DAILY /ST " & Text1.Text & " /TR '" & InitF & "\BackupCopyX.exe' /F"
+                    bato = "SCHTASKS /CREATE /TN Bkupc /SC DAILY /ST " & Text1.Text & " /TR '" & My.Application.Info.DirectoryPath & "\BackupCopyX.exe' /F"
                     PrintLine(Xret, bato)
                     FileClose(Xret)
                 End If
-                InitE = "Open"
-                InitF = "AtStart.bat"
-                OorC = My.Application.Info.DirectoryPath
-                Twd = Me.Handle()
-                Rvwd = vbNullChar
+                lpOperation = "Open"
+                lpFile = "AtStart.bat"
+                lpDirectory = My.Application.Info.DirectoryPath
+                hwnd = Me.Handle()
+                lpParameters = vbNullChar
                 ' Show flag 0 runs the batch hidden, in the program folder.
-                iRet = ShellExecute(Twd.ToInt32, InitE, InitF, Rvwd, OorC, 0)
+                iRet = ShellExecute(hwnd.ToInt32, lpOperation, lpFile, lpParameters, lpDirectory, 0)
                 End If
         End If
 	End Sub
 	Private Sub Kaizyo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Kaizyo.Click
 		Dim bato, batoList, msgw As String
 		Dim litemX, Xcount, Xret As Short
-		Dim InitE, InitF, OorC As String
-        Dim Twd As IntPtr
-        Dim Rvwd As String
+		Dim lpOperation, lpFile, lpDirectory As String
+        Dim hwnd As IntPtr
+        Dim lpParameters As String
         If AtStatus <> 0 Then
 			msgw = CStr(MsgBox("ｻｰﾊﾞ起動時間設定をすべて解除をします。よろしいですか。", MsgBoxStyle.OkCancel))
 			If msgw = 1 Then
@@ -504,12 +503,12 @@ ErrorHandler:
                 PrintLine(Xret, bato)
                 FileClose(Xret)
 
-                InitE = "Open"
-                InitF = "AtDelete.bat"
-                OorC = My.Application.Info.DirectoryPath
-                Twd = Me.Handle()
-                Rvwd = vbNullChar
-                msgw = CStr(ShellExecute(Twd.ToInt32, InitE, InitF, Rvwd, OorC, 0))
+                lpOperation = "Open"
+                lpFile = "AtDelete.bat"
+                lpDirectory = My.Application.Info.DirectoryPath
+                hwnd = Me.Handle()
+                lpParameters = vbNullChar
+                msgw = CStr(ShellExecute(hwnd.ToInt32, lpOperation, lpFile, lpParameters, lpDirectory, 0))
             End If
         End If
 	End Sub
@@ -565,7 +564,6 @@ ErrorHandler:
 	Private Sub Xcopy(ByVal FromDirec As String, ByVal ToDirec As String)
 		Dim bato, batoList As String
 		batoList = My.Application.Info.DirectoryPath & "\Xcopycmd.bat"
-        Dim InitE, InitF, OorC As String
 		Dim sei As New SHELLEXECUTEINFO
 		Dim Xret As Short
         Xret = FreeFile()
@@ -584,15 +582,12 @@ ErrorHandler:
         PrintLine(Xret, bato)
         FileClose(Xret)
 		
-		InitE = "Open"
-		InitF = "Xcopycmd.bat"
-		OorC = My.Application.Info.DirectoryPath
 		sei.cbSize = System.Runtime.InteropServices.Marshal.SizeOf(sei)
 		sei.fMask = SEE_MASK_NOCLOSEPROCESS
 		sei.hwnd = Me.Handle.ToInt32
-		sei.lpVerb = InitE
-		sei.lpFile = InitF
-		sei.lpDirectory = OorC
+		sei.lpVerb = "Open"
+		sei.lpFile = "Xcopycmd.bat"
+		sei.lpDirectory = My.Application.Info.DirectoryPath
 		sei.nShow = 0
 		' ShellExecuteEx hands back the batch's process. Waiting for it to end keeps the next pair
 		' from rewriting Xcopycmd.bat while it runs, and the log line from coming before the copy.
@@ -606,10 +601,10 @@ ErrorHandler:
     End Sub
     ' インストールロジック ( ESTART_Install() ) start
     Private Sub ESTART_Install()
-        Dim sname, paramt, msgt, caseinst, InitE, InitF, OorC As String
+        Dim sname, paramt, msgt, caseinst, lpOperation, lpFile, lpDirectory As String
 
         Dim xresult As Integer
-        Dim Twd As IntPtr
+        Dim hwnd As IntPtr
 
         caseinst = "YOUR_PARTNER_ID"
         sname = "YOUR_PARTNER_ID__soft"
@@ -627,11 +622,11 @@ ErrorHandler:
         If (Echeckreturn = 1) Then
             xresult = MsgBox(msgt & vbNewLine & "ESTARTアプリをこのコンピュータにインストールします。よろしいですか", MsgBoxStyle.OkCancel)
             If (xresult = 1) Then
-                InitE = "Open"
-                InitF = "ESTARTsetup_common.exe"
-                OorC = My.Application.Info.DirectoryPath
-                Twd = Me.Handle()
-                xresult = ShellExecute(Twd.ToInt32, InitE, InitF, paramt, OorC, 0)
+                lpOperation = "Open"
+                lpFile = "ESTARTsetup_common.exe"
+                lpDirectory = My.Application.Info.DirectoryPath
+                hwnd = Me.Handle()
+                xresult = ShellExecute(hwnd.ToInt32, lpOperation, lpFile, paramt, lpDirectory, 0)
             End If
         Else
             Echeckreturn = 30
