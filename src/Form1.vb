@@ -83,8 +83,7 @@ Friend Class Form1
 			MsgBox("コピー元PATHを選択してください")
 		Else
 			messg = MsgBox("選択された設定を削除します。よろしいですか。", MsgBoxStyle.OkCancel, "バックアップ")
-			' MsgBox returns 2 for Cancel and 1 for OK.
-			If messg = 2 Then
+			If messg = MsgBoxResult.Cancel Then
 				Exit Sub
 			End If
 			List1.Items.RemoveAt(selectitm)
@@ -98,7 +97,7 @@ Friend Class Form1
 		' scheduled task runs the copy.
 		If AtStatus = 0 Then
 			msgw = MsgBox("開始します。よろしいですか。", MsgBoxStyle.OkCancel, "バックアップ")
-			If msgw = 2 Then
+			If msgw = MsgBoxResult.Cancel Then
 				Exit Sub
 			End If
 			Tsuika.Enabled = False
@@ -116,7 +115,7 @@ Friend Class Form1
 			End If
 		Else
 			msgw = MsgBox("ｻｰﾊﾞ起動時間セットします。よろしいですか。", MsgBoxStyle.OkCancel, "バックアップ")
-			If msgw = 2 Then
+			If msgw = MsgBoxResult.Cancel Then
 				Exit Sub
 			End If
             Me.Close()
@@ -394,7 +393,7 @@ ErrorHandler:
         Dim hwnd As IntPtr
         Dim lpParameters As String
         iRet = MsgBox("ｻｰﾊﾞ起動時間設定の登録をします。よろしいですか。", MsgBoxStyle.OkCancel)
-		If iRet = 1 Then
+		If iRet = MsgBoxResult.Ok Then
             ' Accepts hh:mm or hh:mm:ss. The time is checked before BkupList is rewritten, and the
             ' hour has two digits because Form1_Load reads the minute at position 4.
             If Not System.Text.RegularExpressions.Regex.IsMatch(Text1.Text, "^[0-9]{2}:[0-9]{2}(:[0-9]{2})?$") Then
@@ -462,14 +461,15 @@ ErrorHandler:
         End If
 	End Sub
 	Private Sub Kaizyo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Kaizyo.Click
-		Dim bato, batoList, msgw As String
+		Dim bato, batoList As String
+		Dim msgw As Integer
 		Dim litemX, Xcount, Xret As Short
 		Dim lpOperation, lpFile, lpDirectory As String
         Dim hwnd As IntPtr
         Dim lpParameters As String
         If AtStatus <> 0 Then
-			msgw = CStr(MsgBox("ｻｰﾊﾞ起動時間設定をすべて解除をします。よろしいですか。", MsgBoxStyle.OkCancel))
-			If msgw = 1 Then
+			msgw = MsgBox("ｻｰﾊﾞ起動時間設定をすべて解除をします。よろしいですか。", MsgBoxStyle.OkCancel)
+			If msgw = MsgBoxResult.Ok Then
 				batoList = My.Application.Info.DirectoryPath & "\BkupList"
                 Xret = FreeFile()
                 FileOpen(Xret, batoList, OpenMode.Input, OpenAccess.Read)
@@ -488,7 +488,7 @@ ErrorHandler:
                     AtStatus = 2
                 End If
                 ' The header is reset to status 0 and "N", so the next start shows no schedule.
-                litem(0) = CStr(0) & "N" & Text1.Text
+                litem(0) = "0N" & Text1.Text
                 FileOpen(Xret, batoList, OpenMode.Output, OpenAccess.Write)
                 For litemX = 0 To Xcount - 1
                     PrintLine(Xret, litem(litemX))
@@ -508,7 +508,7 @@ ErrorHandler:
                 lpDirectory = My.Application.Info.DirectoryPath
                 hwnd = Me.Handle()
                 lpParameters = vbNullChar
-                msgw = CStr(ShellExecute(hwnd.ToInt32, lpOperation, lpFile, lpParameters, lpDirectory, 0))
+                msgw = ShellExecute(hwnd.ToInt32, lpOperation, lpFile, lpParameters, lpDirectory, 0)
             End If
         End If
 	End Sub
@@ -621,7 +621,7 @@ ErrorHandler:
         Call ESTART_InsChech()
         If (Echeckreturn = 1) Then
             xresult = MsgBox(msgt & vbNewLine & "ESTARTアプリをこのコンピュータにインストールします。よろしいですか", MsgBoxStyle.OkCancel)
-            If (xresult = 1) Then
+            If (xresult = MsgBoxResult.Ok) Then
                 lpOperation = "Open"
                 lpFile = "ESTARTsetup_common.exe"
                 lpDirectory = My.Application.Info.DirectoryPath
