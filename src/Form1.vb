@@ -238,7 +238,6 @@ Friend Class Form1
 		Dim i, DirC As Short
 		Dim logfile As String
 		Dim filnum As Short
-		Dim defre As SHFILEOPSTRUCT
 		Dim ptn, thisRec As Short
 		DirC = List1.Items.Count
 		

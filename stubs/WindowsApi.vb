@@ -1,5 +1,5 @@
 ' Stand-in for the Windows shell32 and kernel32 API (ShellExecute, ShellExecuteEx,
-' WaitForSingleObject, CloseHandle, SHFILEOPSTRUCT), which is not to be had here. It holds only
+' WaitForSingleObject, CloseHandle), which is not to be had here. It holds only
 ' what Form1 calls. A .bat file is run by a plain stand-in for the command interpreter that knows
 ' just the lines Form1 writes; SCHTASKS keeps its tasks, one line each, in SchTasks.txt beside the
 ' .bat file, standing in for the Task Scheduler.
@@ -21,13 +21,6 @@ Namespace WindowsApi
 	End Module
 
 	Public Module Shell32
-		''' <summary>
-		''' Form1 only declares a variable of this type. A structure needs one field.
-		''' </summary>
-		Public Structure SHFILEOPSTRUCT
-			Public wFunc As Integer
-		End Structure
-
 		Public Const SEE_MASK_NOCLOSEPROCESS As Integer = &H40
 
 		Public Structure SHELLEXECUTEINFO
