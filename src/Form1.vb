@@ -515,19 +515,16 @@ ErrorHandler:
 	''' Status 0 means no schedule, so register and unregister are disabled.
 	''' </summary>
 	Private Sub RadioButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.Click
-		Touroku.Enabled = False
 		AtStatus = 0
 		Touroku.Enabled = False
 		Kaizyo.Enabled = False
 	End Sub
 	Private Sub RadioButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.Click
-		Touroku.Enabled = True
 		AtStatus = 1
 		Touroku.Enabled = True
 		Kaizyo.Enabled = True
 	End Sub
 	Private Sub RadioButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.Click
-		Touroku.Enabled = True
 		AtStatus = 2
 		Touroku.Enabled = True
 		Kaizyo.Enabled = True
