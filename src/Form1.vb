@@ -160,7 +160,7 @@ Friend Class Form1
 		Dim Xret As Object
 		Dim XrowData, Xbuf As String
         Dim xlineC As Short
-        Dim idx As Integer
+        Dim nowMinute As Integer
 		
 		' Values set here: 0 means the OS did not match, 1 means no key was found, and 11 or 21
 		' means a key exists.
@@ -220,11 +220,11 @@ Friend Class Form1
 			List2.SelectedIndex = 0
 		End If
 		
-		idx = Minute(Now)
+		nowMinute = Minute(Now)
 		Sttime = Text1.Text
 		' When started in the same minute as the start time with scheduled mode on, the copy runs
 		' at once and the form closes. Only the minute is compared.
-		If (Smode = True And idx = CInt(Mid(Sttime, 4, 2))) Then
+		If (Smode = True And nowMinute = CInt(Mid(Sttime, 4, 2))) Then
 			Ready = True
 			Timer1_Tick(Timer1, New System.EventArgs())
 			Me.Close()
